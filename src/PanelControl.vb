@@ -73,11 +73,9 @@ ByVal Title As String)
         Dim top As Integer = 0
         For i As Integer = 0 To _ParentControl.Count - 1
             Dim ctl As PanelControl = _ParentControl(i)
-            If ctl.Collapsed Then
-                ctl.SetBounds(0, top, Me.Parent.ClientSize.Width, BarHeight)
-            Else
-                ctl.SetBounds(0, top, Me.Parent.ClientSize.Width, _ParentControl.SpaceLength)
-            End If
+            Dim height As Integer = _ParentControl.SpaceLength
+            If ctl.Collapsed Then height = BarHeight
+            ctl.SetBounds(0, top, Me.Parent.ClientSize.Width, height)
             top += ctl.Height
         Next
     End Sub
