@@ -100,6 +100,11 @@ ByVal Title As String)
     End Sub
 
     Public Sub Clear()
+        ' Each section is disposed, which also takes it out of pnl_Main, so its window handle is
+        ' freed.
+        For i As Integer = pnl_Main.Controls.Count - 1 To 0 Step -1
+            pnl_Main.Controls.Item(i).Dispose()
+        Next
         pnl_Main.Controls.Clear()
     End Sub
 
