@@ -71,9 +71,10 @@ ByVal Title As String)
     Private Sub LayoutSections()
         If IsNothing(Me.Parent) Then Exit Sub
         Dim top As Integer = 0
+        Dim space As Integer = _ParentControl.SpaceLength
         For i As Integer = 0 To _ParentControl.Count - 1
             Dim ctl As PanelControl = _ParentControl(i)
-            Dim height As Integer = _ParentControl.SpaceLength
+            Dim height As Integer = space
             If ctl.Collapsed Then height = BarHeight
             ctl.SetBounds(0, top, Me.Parent.ClientSize.Width, height)
             top += ctl.Height
