@@ -108,7 +108,7 @@ ByVal Title As String)
         pnl_Main.Controls.Clear()
     End Sub
 
-    Private Sub MainControl_ResizeEnd( _
+    Private Sub pnl_Main_Resize( _
 ByVal sender As Object, _
 ByVal e As System.EventArgs) _
 Handles pnl_Main.Resize
