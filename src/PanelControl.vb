@@ -6,7 +6,7 @@ Public Class PanelControl
     Inherits System.Windows.Forms.Panel
 
     ' Height of the title bar, the height of a collapsed section.
-    Private Const BarHeight As Integer = 23
+    Friend Const BarHeight As Integer = 23
 
     Private _ParentControl As PanelParentControl
     Private _Title As String

@@ -81,7 +81,7 @@ ByVal Title As String) As PanelControl
             Else
                 ' Subtracts 23 pixels for every section but one. For example, a height of 431 with
                 ' 3 sections gives 431 - 2*23 = 385.
-                Return pnl_Main.Height - (Me.Count - 1) * 23
+                Return pnl_Main.Height - (Me.Count - 1) * PanelControl.BarHeight
             End If
         End Get
     End Property
